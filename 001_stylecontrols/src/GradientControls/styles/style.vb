@@ -1,0 +1,71 @@
+Imports style_controls.GradientControls
+
+Namespace GradientControls.styles
+    ''' <summary>
+    ''' Holds a set of gradient settings that gradientBase.GradientStyle copies onto a control.
+    ''' </summary>
+    Public Class style
+        Private p As List(Of Single)
+        <System.ComponentModel.Category("Appearance"), ComponentModel.Description("The array of positions as a decimal, E.G. 0.75, that corresponds to the gradient color of the same index in the multicolor gradient.")> _
+        Public Property GradientPositions() As List(Of Single)
+            Get
+                Return p
+            End Get
+            Set(ByVal value As List(Of Single))
+                ' Nothing is ignored and the old list stays. An empty list is taken without a
+                ' range check, because Max and Min throw on an empty sequence.
+                If value Is Nothing Then
+                ElseIf value.Count = 0 Then
+                    p = value
+                Else
+                    ' A list with any position outside 0 to 1 is dropped silently and the old list
+                    ' stays. For example, {0, 0.5, 1} is kept and {0, 1.2} is ignored.
+                    If value.Max <= 1 And value.Min >= 0 Then p = value
+                End If
+            End Set
+        End Property
+        Private ang As Integer
+        ''' <summary>
+        ''' Starts empty rather than Nothing, so callers can Add to it without a null check.
+        ''' </summary>
+        Private colo As New List(Of Color)(0)
+        <System.ComponentModel.Category("Appearance"), ComponentModel.Description("A generic list of colors that make up the multicolor gradient.")> _
+        Public Property GradientColorArray() As List(Of Color)
+            Get
+                Return colo
+            End Get
+            Set(ByVal value As List(Of Color))
+                colo = value
+            End Set
+        End Property
+
+
+        <System.ComponentModel.Category("Appearance"), System.ComponentModel.DefaultValue(90), ComponentModel.Description("The angle to rotate the gradient.")> _
+        Public Property GradientAngle() As Integer
+            Get
+                Return ang
+            End Get
+            Set(ByVal value As Integer)
+                Dim range As New Boolean
+                range = -1 < value
+                If range < 256 Then ang = value Else ang = 90
+            End Set
+        End Property
+
+        Const z As Single = 0.0
+
+        ''' <summary>
+        ''' Creates a new instance of the style class
+        ''' </summary>
+        ''' <param name="GradientColor">A list of colors for the gradient</param>
+        ''' <param name="GradientPosition">A list of decimal positions the gradients are located in</param>
+        ''' <param name="angle">The rotation of the gradient</param>
+        Public Sub New(ByVal GradientColor As List(Of Color), ByVal GradientPosition As List(Of Single), Optional ByVal angle As Integer = 90)
+            GradientColorArray = New List(Of Color)(0)
+            GradientPositions = New List(Of Single)(0)
+            GradientAngle = angle
+        End Sub
+
+    End Class
+
+End Namespace

@@ -1,0 +1,112 @@
+Imports System.Drawing
+Namespace imaging
+Partial Public Class ColorReplacer
+    Inherits System.ComponentModel.Component
+    '''<summary>
+    '''defines the color to be replaced
+    ''' </summary>
+    Private start As Color
+    '''<summary>
+    '''defines the color to replace the replaced color
+    ''' </summary>
+    Private last As Color
+    '''<summary>
+    '''deals with the image that the user wants to edit
+    ''' </summary>
+    Private pic As Image
+    '''<summary>
+    '''defines the points which user wants to replace colors in image
+    ''' </summary>
+    Public EditedPoints() As Point
+    '''<summary>
+    '''used to define the color to be replaced
+    ''' </summary>
+    ''' <returns>returns the current color value of start</returns>
+    Public Property CurrentColor() As Color
+        Get
+            Return start
+        End Get
+        Set(ByVal Value As Color)
+            start = Value
+        End Set
+    End Property
+    '''<summary>
+    '''used to define the color to replace the replaced color
+    ''' </summary>
+    ''' <returns>returns the current value of last, which isn't replace befor replacing</returns>
+    Public Property NewColor() As Color
+        Get
+            Return last
+        End Get
+        Set(ByVal Value As Color)
+            last = Value
+        End Set
+    End Property
+    '''<summary>
+    '''the image to be edited
+    ''' </summary>
+    ''' <returns>returns the current image being edited</returns>
+    Public Property image() As Image
+        Get
+            Return pic
+        End Get
+        Set(ByVal Value As Image)
+            pic = Value
+        End Set
+    End Property
+    '''<summary>
+    '''the rectangle that defines the edited area of the image
+    ''' </summary>
+    ''' <returns>returns the rectangle in from the point (0, 0)
+    ''' from (0 + image.width, 0 + image.height)</returns>
+    Private Property rect() As Rectangle
+        Get
+            ' Throws if image is Nothing; the setter ignores its value, so this always follows the
+            ' current image size.
+            Return New System.Drawing.Rectangle(0, 0, Me.image.Width, Me.image.Height)
+        End Get
+        Set(ByVal Value As Rectangle)
+
+        End Set
+    End Property
+    '''<summary>
+    '''replaces the color at the searched points of the image
+    ''' </summary>
+    ''' <param name="save">if true, will save the edited image.</param>
+    ''' <param name="SaveTo">if save is true, will save the image under that location and name</param>
+    ''' <returns>returns the edited image, or the original image if replacing fails</returns>
+    Public Function RunReplace(ByVal save As Boolean, Optional ByVal SaveTo As String = "") As Image
+        Try
+            ' EditedPoints is replaced on every run, so it only holds the points of the latest
+            ' replace.
+            EditedPoints = PixelSearch()
+            Dim i As Integer = 0
+            'loads the image as bitmap
+            Dim bmp As New Bitmap(Me.image)
+            ' Every point must lie inside the bitmap, or SetPixel throws and the original image is
+            ' returned.
+            While Not i = EditedPoints.Count
+
+                ' Pixels are set on the new Bitmap copy, so the image property keeps the unedited
+                ' picture.
+                bmp.SetPixel(EditedPoints(i).X, EditedPoints(i).Y, NewColor)
+                i = i + 1
+                'checks if image has been edited
+            End While
+            ' A save needs save set to True and more than one edited point; with the default empty
+            ' SaveTo the save throws and the edits are discarded.
+            If EditedPoints.Count > 1 = True And save = True Then
+                'if user wants to save image
+                bmp.Save(SaveTo)
+            End If
+            'Returns the edited image
+            Return bmp
+        Catch ex As Exception
+            ' Any failure, including an unset image, returns the stored image unchanged rather
+            ' than a partial edit.
+            Return Me.image
+        End Try
+    End Function
+
+End Class
+End Namespace

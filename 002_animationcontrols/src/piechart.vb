@@ -1,0 +1,1019 @@
+''' <summary>
+''' Draws up to ten categories as pie slices in order 1 to 10, each sweeping value / master_value of
+''' the full circle.
+''' </summary>
+Public Class piechart
+
+    ''' <summary>
+    ''' Per-degree tables indexed 0 to 359, filled in Paint and read on mouse click.
+    ''' </summary>
+    Dim x(359) As Integer
+
+    Dim y(359) As Integer
+
+    Dim sl(359) As String
+
+    Dim start1 As Integer
+
+    ''' <summary>
+    ''' Degree counter for the second loop in Paint. It is kept as a field and set back to 0 after
+    ''' the loop.
+    ''' </summary>
+    Dim a As Integer = 0
+    ''' <summary>
+    ''' One slot per category, at an index equal to the category number minus one.
+    ''' </summary>
+    Dim enda(9) As Integer
+
+    Dim starta(9) As Integer
+
+    Dim master As Integer
+
+    Dim name1 As String
+
+    Dim color1 As System.Drawing.Color
+
+    Dim val1 As Integer
+
+    Dim name2 As String
+
+    Dim color2 As System.Drawing.Color
+
+    Dim val2 As Integer
+
+    Dim name3 As String
+
+    Dim color3 As System.Drawing.Color
+
+    Dim val3 As Integer
+
+    Dim name4 As String
+
+    Dim color4 As System.Drawing.Color
+
+    Dim val4 As Integer
+
+    Dim name5 As String
+
+    Dim color5 As System.Drawing.Color
+
+    Dim val5 As Integer
+
+    Dim name6 As String
+
+    Dim color6 As System.Drawing.Color
+
+    Dim val6 As Integer
+
+    Dim name7 As String
+
+    Dim color7 As System.Drawing.Color
+
+    Dim val7 As Integer
+
+    Dim name8 As String
+
+    Dim color8 As System.Drawing.Color
+
+    Dim val8 As Integer
+
+    Dim name9 As String
+
+    Dim color9 As System.Drawing.Color
+
+    Dim val9 As Integer
+
+    Dim name10 As String
+
+    Dim color10 As System.Drawing.Color
+
+    Dim val10 As Integer
+
+    Property master_value As Integer
+
+        Get
+
+            Return master
+
+        End Get
+
+        Set(ByVal value As Integer)
+
+            master = value
+
+        End Set
+
+    End Property
+
+    Property catagory1_Name As String
+
+        Get
+
+            Return name1
+
+        End Get
+
+        Set(ByVal value As String)
+
+            name1 = value
+
+        End Set
+
+    End Property
+
+    Property catagory1_color As System.Drawing.Color
+
+        Get
+
+            Return color1
+
+        End Get
+
+        Set(ByVal value As System.Drawing.Color)
+
+            color1 = value
+
+        End Set
+
+    End Property
+
+    Property catagory1_value As Integer
+
+        Get
+
+            Return val1
+
+        End Get
+
+        Set(ByVal value As Integer)
+
+            val1 = value
+
+        End Set
+
+    End Property
+
+
+    Property catagory2_Name As String
+
+        Get
+
+            Return name2
+
+        End Get
+
+        Set(ByVal value As String)
+
+            name2 = value
+
+        End Set
+
+    End Property
+
+    Property catagory2_color As System.Drawing.Color
+
+        Get
+
+            Return color2
+
+        End Get
+
+        Set(ByVal value As System.Drawing.Color)
+
+            color2 = value
+
+        End Set
+
+    End Property
+
+    Property catagory2_value As Integer
+
+        Get
+
+            Return val2
+
+        End Get
+
+        Set(ByVal value As Integer)
+
+            val2 = value
+
+        End Set
+
+    End Property
+
+    Property catagory3_Name As String
+
+        Get
+
+            Return name3
+
+        End Get
+
+        Set(ByVal value As String)
+
+            name3 = value
+
+        End Set
+
+    End Property
+
+    Property catagory3_color As System.Drawing.Color
+
+        Get
+
+            Return color3
+
+        End Get
+
+        Set(ByVal value As System.Drawing.Color)
+
+            color3 = value
+
+        End Set
+
+    End Property
+
+    Property catagory3_value As Integer
+
+        Get
+
+            Return val3
+
+        End Get
+
+        Set(ByVal value As Integer)
+
+            val3 = value
+
+        End Set
+
+    End Property
+
+    Property catagory4_Name As String
+
+        Get
+
+            Return name4
+
+        End Get
+
+        Set(ByVal value As String)
+
+            name4 = value
+
+        End Set
+
+    End Property
+
+    Property catagory4_color As System.Drawing.Color
+
+        Get
+
+            Return color4
+
+        End Get
+
+        Set(ByVal value As System.Drawing.Color)
+
+            color4 = value
+
+        End Set
+
+    End Property
+
+    Property catagory4_value As Integer
+
+        Get
+
+            Return val4
+
+        End Get
+
+        Set(ByVal value As Integer)
+
+            val4 = value
+
+        End Set
+
+    End Property
+
+    Property catagory5_Name As String
+
+        Get
+
+            Return name5
+
+        End Get
+
+        Set(ByVal value As String)
+
+            name5 = value
+
+        End Set
+
+    End Property
+
+    Property catagory5_color As System.Drawing.Color
+
+        Get
+
+            Return color5
+
+        End Get
+
+        Set(ByVal value As System.Drawing.Color)
+
+            color5 = value
+
+        End Set
+
+    End Property
+
+    Property catagory5_value As Integer
+
+        Get
+
+            Return val5
+
+        End Get
+
+        Set(ByVal value As Integer)
+
+            val5 = value
+
+        End Set
+
+    End Property
+
+    Property catagory6_Name As String
+
+        Get
+
+            Return name6
+
+        End Get
+
+        Set(ByVal value As String)
+
+            name6 = value
+
+        End Set
+
+    End Property
+
+    Property catagory6_color As System.Drawing.Color
+
+        Get
+
+            Return color6
+
+        End Get
+
+        Set(ByVal value As System.Drawing.Color)
+
+            color6 = value
+
+        End Set
+
+    End Property
+
+    Property catagory6_value As Integer
+
+        Get
+
+            Return val6
+
+        End Get
+
+        Set(ByVal value As Integer)
+
+            val6 = value
+
+        End Set
+
+    End Property
+
+    Property catagory7_Name As String
+
+        Get
+
+            Return name7
+
+        End Get
+
+        Set(ByVal value As String)
+
+            name7 = value
+
+        End Set
+
+    End Property
+
+    Property catagory7_color As System.Drawing.Color
+
+        Get
+
+            Return color7
+
+        End Get
+
+        Set(ByVal value As System.Drawing.Color)
+
+            color7 = value
+
+        End Set
+
+    End Property
+
+    Property catagory7_value As Integer
+
+        Get
+
+            Return val7
+
+        End Get
+
+        Set(ByVal value As Integer)
+
+            val7 = value
+
+        End Set
+
+    End Property
+
+    Property catagory8_Name As String
+
+        Get
+
+            Return name8
+
+        End Get
+
+        Set(ByVal value As String)
+
+            name8 = value
+
+        End Set
+
+    End Property
+
+    Property catagory8_color As System.Drawing.Color
+
+        Get
+
+            Return color8
+
+        End Get
+
+        Set(ByVal value As System.Drawing.Color)
+
+            color8 = value
+
+        End Set
+
+    End Property
+
+    Property catagory8_value As Integer
+
+        Get
+
+            Return val8
+
+        End Get
+
+        Set(ByVal value As Integer)
+
+            val8 = value
+
+        End Set
+
+    End Property
+
+    Property catagory9_Name As String
+
+        Get
+
+            Return name9
+
+        End Get
+
+        Set(ByVal value As String)
+
+            name9 = value
+
+        End Set
+
+    End Property
+
+    Property catagory9_color As System.Drawing.Color
+
+        Get
+
+            Return color9
+
+        End Get
+
+        Set(ByVal value As System.Drawing.Color)
+
+            color9 = value
+
+        End Set
+
+    End Property
+
+    Property catagory9_value As Integer
+
+        Get
+
+            Return val9
+
+        End Get
+
+        Set(ByVal value As Integer)
+
+            val9 = value
+
+        End Set
+
+    End Property
+
+    Property catagory10_Name As String
+
+        Get
+
+            Return name10
+
+        End Get
+
+        Set(ByVal value As String)
+
+            name10 = value
+
+        End Set
+
+    End Property
+
+    Property catagory10_color As System.Drawing.Color
+
+        Get
+
+            Return color10
+
+        End Get
+
+        Set(ByVal value As System.Drawing.Color)
+
+            color10 = value
+
+        End Set
+
+    End Property
+
+    Property catagory10_value As Integer
+
+        Get
+
+            Return val10
+
+        End Get
+
+        Set(ByVal value As Integer)
+
+            val10 = value
+
+        End Set
+
+    End Property
+
+    Private Sub piechart_Mouseclick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseClick
+
+        ' These mirror x and y but keep a coordinate only where it equals the click position.
+        ' Every other slot stays 0.
+        Dim mouseX(x.Count - 1) As Integer
+
+        Dim mouseY(y.Count - 1) As Integer
+
+        Dim mAY(359) As Integer
+
+        Dim i As Integer = 0
+
+        While i <> x.Count
+
+            If x(i) = e.X Then
+
+                mouseX(i) = x(i)
+
+            End If
+
+            i += 1
+
+        End While
+
+        i = 0
+
+        While i <> y.Count
+
+            If y(i) = e.Y Then
+
+                mouseY(i) = y(i)
+
+                ' For each matched row, mAY holds the distance from that point to the bottom edge.
+                mAY(i) = Height - y(i)
+
+            End If
+
+            i += 1
+
+        End While
+
+        i = 0
+
+
+        While i <> 360
+
+            If e.X = mouseX(i) And mouseY(i) < e.Y < mAY(i) Then
+
+
+            End If
+
+            i += 1
+
+        End While
+
+    End Sub
+
+    Public Event click_slice()
+
+    Private Sub piechart_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
+
+        Dim graph As System.Drawing.Graphics = e.Graphics
+
+        Dim start As Integer
+
+        ' One Try covers all ten categories, so an exception in any one of them stops the ones
+        ' after it.
+        Try
+
+            ' Comparing with Nothing treats an empty name and a value of 0 as Nothing, so such a
+            ' category is skipped. The next slice then starts where the last drawn one ended.
+            If catagory1_Name <> Nothing AndAlso catagory1_value <> Nothing Then
+
+
+                Dim color As New System.Drawing.SolidBrush(catagory1_color)
+
+                ' Example: value 25 with master_value 100 gives 0.25 * 360 = 90 degrees. With
+                ' master_value 0 the quotient is infinite or NaN, the Integer conversion throws,
+                ' and the Catch ends drawing for all categories.
+                Dim x As Double = catagory1_value / master_value
+
+                x *= 360
+
+                ' The conversion rounds to the nearest whole degree with ties to even, so the
+                ' rounded sweeps need not add up to 360. Value 1 of master 7 gives 51.43, which is
+                ' drawn as 51.
+                Dim angle As Integer = x
+
+                ' Category 1 always starts at 0 degrees, and start then marks where the next slice
+                ' begins.
+                start = angle
+
+                ' From here on, enda holds a slice's starting angle and starta its sweep, both in
+                ' degrees.
+                enda(0) = 0
+
+                starta(0) = angle
+
+                ' FillPie measures angles clockwise from the positive x axis. The pie fills the
+                ' whole client area, so a control that is not square draws an ellipse.
+                graph.FillPie(color, 0, 0, Width, Height, 0, angle)
+
+            End If
+
+            If catagory2_Name <> Nothing AndAlso catagory2_value <> Nothing Then
+
+
+                Dim color As New System.Drawing.SolidBrush(catagory2_color)
+
+                Dim x As Double = catagory2_value / master_value
+
+                x *= 360
+
+                Dim angle As Integer = x
+
+                ' start is read before it is advanced, so each slice begins where the previously
+                ' drawn one ended.
+                enda(1) = start
+
+                starta(1) = angle
+
+                graph.FillPie(color, 0, 0, Width, Height, start, angle)
+
+                ' If the values total more than master_value, start passes 360 and later slices
+                ' paint over earlier ones.
+                start += angle
+
+            End If
+
+
+            If catagory3_Name <> Nothing AndAlso catagory3_value <> Nothing Then
+
+
+                Dim color As New System.Drawing.SolidBrush(catagory3_color)
+
+                Dim x As Double = catagory3_value / master_value
+
+                x *= 360
+
+                Dim angle As Integer = x
+
+                enda(2) = start
+
+                starta(2) = angle
+
+                graph.FillPie(color, 0, 0, Width, Height, start, angle)
+
+                start += angle
+
+            End If
+
+
+            If catagory4_Name <> Nothing AndAlso catagory4_value <> Nothing Then
+
+
+                Dim color As New System.Drawing.SolidBrush(catagory4_color)
+
+                Dim x As Double = catagory4_value / master_value
+
+                x *= 360
+
+                Dim angle As Integer = x
+
+                enda(3) = start
+
+                starta(3) = angle
+
+                graph.FillPie(color, 0, 0, Width, Height, start, angle)
+
+                start += angle
+
+            End If
+
+
+            If catagory5_Name <> Nothing AndAlso catagory5_value <> Nothing Then
+
+
+                Dim color As New System.Drawing.SolidBrush(catagory5_color)
+
+                Dim x As Double = catagory5_value / master_value
+
+                x *= 360
+
+                Dim angle As Integer = x
+
+                enda(4) = start
+
+                starta(4) = angle
+
+                graph.FillPie(color, 0, 0, Width, Height, start, angle)
+
+                start += angle
+
+            End If
+
+            If catagory6_Name <> Nothing AndAlso catagory6_value <> Nothing Then
+
+
+                Dim color As New System.Drawing.SolidBrush(catagory6_color)
+
+                Dim x As Double = catagory6_value / master_value
+
+                x *= 360
+
+                Dim angle As Integer = x
+
+                enda(5) = start
+
+                starta(5) = angle
+
+                graph.FillPie(color, 0, 0, Width, Height, start, angle)
+
+                start += angle
+
+            End If
+
+            If catagory7_Name <> Nothing AndAlso catagory7_value <> Nothing Then
+
+
+                Dim color As New System.Drawing.SolidBrush(catagory7_color)
+
+                Dim x As Double = catagory7_value / master_value
+
+                x *= 360
+
+                Dim angle As Integer = x
+
+                enda(6) = start
+
+                starta(6) = angle
+
+                graph.FillPie(color, 0, 0, Width, Height, start, angle)
+
+                start += angle
+
+            End If
+
+            If catagory8_Name <> Nothing AndAlso catagory8_value <> Nothing Then
+
+
+                Dim color As New System.Drawing.SolidBrush(catagory8_color)
+
+                Dim x As Double = catagory8_value / master_value
+
+                x *= 360
+
+                Dim angle As Integer = x
+
+                enda(7) = start
+
+                starta(7) = angle
+
+                graph.FillPie(color, 0, 0, Width, Height, start, angle)
+
+                start += angle
+
+            End If
+
+            If catagory9_Name <> Nothing AndAlso catagory9_value <> Nothing Then
+
+
+                Dim color As New System.Drawing.SolidBrush(catagory9_color)
+
+                Dim x As Double = catagory9_value / master_value
+
+                x *= 360
+
+                Dim angle As Integer = x
+
+                enda(8) = start
+
+                starta(8) = angle
+
+                graph.FillPie(color, 0, 0, Width, Height, start, angle)
+
+                start += angle
+
+            End If
+
+            If catagory10_Name <> Nothing AndAlso catagory10_value <> Nothing Then
+
+
+                Dim color As New System.Drawing.SolidBrush(catagory10_color)
+
+                Dim x As Double = catagory10_value / master_value
+
+                x *= 360
+
+                Dim angle As Integer = x
+
+                enda(9) = start
+
+                starta(9) = angle
+
+                graph.FillPie(color, 0, 0, Width, Height, start, angle)
+
+                start += angle
+
+            End If
+
+        Catch ex As Exception
+
+
+        End Try
+
+        Try
+
+            ' Runs over degrees 0 through 358.
+            While a <> 359
+
+                If starta(9) < a < enda(9) Then
+
+                    ' Point at distance Width from the control origin at angle a, with degrees
+                    ' converted to radians: a = 90 gives x 0 and y equal to Width.
+                    x(a) = (Width * Math.Cos(a * Math.PI / 180))
+
+                    y(a) = (Width * Math.Sin(a * Math.PI / 180))
+
+                    sl(a) = "catagory10"
+
+
+                End If
+
+                ' The checks run from category 10 down to 1, so when more than one matches a
+                ' degree, the one checked last overwrites x, y and sl.
+                If starta(8) < a < enda(8) Then
+
+                    x(a) = (Width * Math.Cos(a * Math.PI / 180))
+
+                    y(a) = (Width * Math.Sin(a * Math.PI / 180))
+
+                    sl(a) = "catagory9"
+
+                End If
+
+                If starta(7) < a < enda(7) Then
+
+                    x(a) = (Width * Math.Cos(a * Math.PI / 180))
+
+                    y(a) = (Width * Math.Sin(a * Math.PI / 180))
+
+                    sl(a) = "catagory8"
+
+                End If
+
+                If starta(6) < a < enda(6) Then
+
+                    x(a) = (Width * Math.Cos(a * Math.PI / 180))
+
+                    y(a) = (Width * Math.Sin(a * Math.PI / 180))
+
+                    sl(a) = "catagory7"
+
+                End If
+
+                If starta(5) < a < enda(5) Then
+
+                    x(a) = (Width * Math.Cos(a * Math.PI / 180))
+
+                    y(a) = (Width * Math.Sin(a * Math.PI / 180))
+
+                    sl(a) = "catagory6"
+
+                End If
+
+                If starta(4) < a < enda(4) Then
+
+                    x(a) = (Width * Math.Cos(a * Math.PI / 180))
+
+                    y(a) = (Width * Math.Sin(a * Math.PI / 180))
+
+                    sl(a) = "catagory5"
+
+                End If
+
+                If starta(3) < a < enda(3) Then
+
+                    x(a) = (Width * Math.Cos(a * Math.PI / 180))
+
+                    y(a) = (Width * Math.Sin(a * Math.PI / 180))
+
+                    sl(a) = "catagory4"
+
+                End If
+
+                If starta(2) < a < enda(2) Then
+
+                    x(a) = (Width * Math.Cos(a * Math.PI / 180))
+
+                    y(a) = (Width * Math.Sin(a * Math.PI / 180))
+
+                    sl(a) = "catagory3"
+
+                End If
+
+                If starta(1) < a < enda(1) Then
+
+                    x(a) = (Width * Math.Cos(a * Math.PI / 180))
+
+                    y(a) = (Width * Math.Sin(a * Math.PI / 180))
+
+                    sl(a) = "catagory2"
+
+                End If
+
+                If -1 < a < enda(0) Then
+
+                    x(a) = (Width * Math.Cos(a * Math.PI / 180))
+
+                    y(a) = (Width * Math.Sin(a * Math.PI / 180))
+
+                    sl(a) = "catagory2"
+
+                End If
+
+                a += 1
+
+            End While
+
+            ' Reset so the next paint starts again at degree 0.
+            a = 0
+
+        Catch ex As Exception
+
+
+        End Try
+
+    End Sub
+
+
+End Class

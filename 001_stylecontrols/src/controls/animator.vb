@@ -69,7 +69,7 @@ Public Class animator
     ''' the image sizemode
     ''' </summary>
     ''' <returns>a value from enum PictureBoxSizeMode</returns>
-    <ComponentModel.Description("the size mode that defines how the picture streches"),
+    <System.ComponentModel.Description("the size mode that defines how the picture streches"),
     System.ComponentModel.DefaultValue(PictureBoxSizeMode.StretchImage)> _
     Public Property sizemode() As PictureBoxSizeMode
         Get

@@ -70,6 +70,23 @@ Partial Public Class ColorReplacer
         End Set
     End Property
     '''<summary>
+    '''searches the edited area of the image for the color to be replaced
+    ''' </summary>
+    ''' <returns>returns every point inside rect whose pixel has the CurrentColor</returns>
+    Private Function PixelSearch() As Point()
+        Dim found As New List(Of Point)
+        Dim area As Rectangle = rect
+        Using bmp As New Bitmap(Me.image)
+            For y As Integer = area.Top To area.Bottom - 1
+                For x As Integer = area.Left To area.Right - 1
+                    ' GetPixel returns unnamed colors, so the ARGB values are compared
+                    If bmp.GetPixel(x, y).ToArgb = CurrentColor.ToArgb Then found.Add(New Point(x, y))
+                Next
+            Next
+        End Using
+        Return found.ToArray
+    End Function
+    '''<summary>
     '''replaces the color at the searched points of the image
     ''' </summary>
     ''' <param name="save">if true, will save the edited image.</param>

@@ -1,0 +1,30 @@
+Public Class ImagingTests
+    Inherits Host
+
+    <Fact>
+    Sub ColorReplacerRepaintsThePixelsOfTheCurrentColour()
+        Dim red = Color.FromArgb(255, 200, 0, 0)
+        Dim blue = Color.FromArgb(255, 0, 0, 200)
+        Dim original As New Bitmap(3, 2)
+        original.SetPixel(0, 0, red)
+        original.SetPixel(2, 1, red)
+        original.SetPixel(1, 0, Color.White)
+        Dim replacer As New ColorReplacer With {.image = original, .CurrentColor = red, .NewColor = blue}
+
+        Dim edited As Bitmap = replacer.RunReplace(False)
+        Assert.Equal({New Point(0, 0), New Point(2, 1)}, replacer.EditedPoints)
+        Assert.Equal(blue.ToArgb, edited.GetPixel(0, 0).ToArgb)
+        Assert.Equal(blue.ToArgb, edited.GetPixel(2, 1).ToArgb)
+        Assert.Equal(Color.White.ToArgb, edited.GetPixel(1, 0).ToArgb)
+        Assert.Equal(red.ToArgb, original.GetPixel(0, 0).ToArgb)
+
+        Dim saved = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString() & ".png")
+        replacer.RunReplace(True, saved)
+        Using written As New Bitmap(saved)
+            Assert.Equal(blue.ToArgb, written.GetPixel(2, 1).ToArgb)
+        End Using
+        File.Delete(saved)
+
+        Assert.Null(New ColorReplacer().RunReplace(False))
+    End Sub
+End Class

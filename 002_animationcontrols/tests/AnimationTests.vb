@@ -1,0 +1,84 @@
+Public Class AnimationTests
+    Inherits Host
+
+    <Fact>
+    Sub PictureboxShowsTheImagesFromTheEndBackwardAfterTheFirst()
+        Dim shown As New List(Of String)
+        Dim box = Hosted(New animation_controls.picturebox With {.images = "a#b#c", .enable = True, .interval = 5})
+        ' Mono's PictureBox refuses a new ImageLocation while the last one still loads.
+        Dim loaded As Boolean
+        AddHandler box.PictureBox1.LoadCompleted, Sub() loaded = True
+        box.Timer1.Enabled = False
+        For i = 1 To 4
+            loaded = False
+            Raise(box.Timer1, "OnTick")
+            shown.Add(box.PictureBox1.ImageLocation)
+            Dim until = Now.AddSeconds(5)
+            While Not loaded AndAlso Now < until
+                Application.DoEvents()
+            End While
+        Next
+        Assert.Equal({"a", "c", "b", "a"}, shown)
+        Assert.Equal(5, box.Timer1.Interval)
+
+        Dim idle = Hosted(New animation_controls.picturebox With {.images = "a#b#c", .enable = False})
+        Raise(idle.Timer1, "OnTick")
+        Assert.True(String.IsNullOrEmpty(idle.PictureBox1.ImageLocation))
+    End Sub
+
+    <Fact>
+    Sub ScrollingTextDropsACharacterEachTickAndRestartsWhenEmpty()
+        Dim scroller = Hosted(New scrolling_text With {.scrolltext = "abc", .enable = True})
+        Dim shown As New List(Of String)
+        For i = 1 To 5
+            Raise(scroller.Timer1, "OnTick")
+            shown.Add(scroller.Label1.Text)
+        Next
+        Assert.Equal({"abc", "bc", "c", "", "abc"}, shown)
+
+        Raise(scroller.Timer1, "OnTick")
+        scroller.enable = False
+        Raise(scroller.Timer1, "OnTick")
+        Assert.Equal("abc", scroller.Label1.Text)
+    End Sub
+
+    <Fact>
+    Sub ShrinkTimerShrinksAboutTheCentreUntilTheEndSize()
+        Dim target = Hosted(New Label With {.Bounds = New Rectangle(10, 20, 20, 14)})
+        Dim timer As New animation.controls.shrinkTimer With {.TargetControl = target, .shrink_width = 16, .shrink_height = 12}
+        Dim bounds As New List(Of Rectangle)
+        For i = 1 To 4
+            Raise(timer, "OnTick")
+            bounds.Add(target.Bounds)
+        Next
+        Assert.Equal({New Rectangle(11, 21, 18, 12), New Rectangle(12, 22, 16, 10),
+                      New Rectangle(13, 22, 14, 10), New Rectangle(13, 22, 14, 10)}, bounds)
+    End Sub
+
+    Private Function Chart() As piechart
+        Return Hosted(New piechart With {.master_value = 100, .BackColor = Color.White,
+                      .catagory1_Name = "first", .catagory1_value = 25, .catagory1_color = Color.Red,
+                      .catagory2_Name = "rest", .catagory2_value = 75, .catagory2_color = Color.Blue}, New Size(200, 200))
+    End Function
+
+    <Fact>
+    Sub PiechartDrawsEachCategoryAsItsShareOfTheCircle()
+        Dim pixels = Painted(Chart())
+        ' FillPie runs clockwise from the x axis: 0 to 90 degrees is the lower right quarter.
+        Assert.Equal(Color.Red.ToArgb, pixels.GetPixel(150, 150).ToArgb)
+        Assert.Equal(Color.Blue.ToArgb, pixels.GetPixel(50, 50).ToArgb)
+        Assert.Equal(Color.Blue.ToArgb, pixels.GetPixel(150, 50).ToArgb)
+    End Sub
+
+    <Fact>
+    Sub PiechartSkipsACategoryWithNoNameOrNoValue()
+        Dim unnamed = Chart()
+        unnamed.catagory2_Name = ""
+        Dim novalue = Chart()
+        novalue.catagory2_value = 0
+        For Each pixels In {Painted(unnamed), Painted(novalue)}
+            Assert.Equal(Color.Red.ToArgb, pixels.GetPixel(150, 150).ToArgb)
+            Assert.Equal(Color.White.ToArgb, pixels.GetPixel(50, 50).ToArgb)
+        Next
+    End Sub
+End Class

@@ -1,0 +1,40 @@
+Imports System.Reflection
+
+' Windows Forms under Mono is not thread-safe, so the tests of this assembly run one at a time.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Hosts controls on shown forms, closed after each test, and raises their own events the way
+''' the form's message loop does.
+''' </summary>
+Public MustInherit Class Host
+    Implements IDisposable
+
+    Private ReadOnly forms As New List(Of Form)
+
+    Protected Function Hosted(Of T As Control)(control As T, Optional size As Size = Nothing) As T
+        Dim form As New Form
+        forms.Add(form)
+        If Not size.IsEmpty Then control.Size = size
+        form.Controls.Add(control)
+        form.Show()
+        Return control
+    End Function
+
+    ''' <summary>
+    ''' Calls a protected On... method such as OnTick or OnMouseClick on target.
+    ''' </summary>
+    Protected Shared Sub Raise(target As Object, method As String, Optional e As EventArgs = Nothing)
+        target.GetType().GetMethod(method, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(target, {If(e, EventArgs.Empty)})
+    End Sub
+
+    Protected Shared Function Painted(control As Control) As Bitmap
+        Dim bmp As New Bitmap(control.Width, control.Height)
+        control.DrawToBitmap(bmp, New Rectangle(Point.Empty, control.Size))
+        Return bmp
+    End Function
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        forms.ForEach(Sub(form) form.Dispose())
+    End Sub
+End Class

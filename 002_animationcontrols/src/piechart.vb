@@ -634,6 +634,9 @@ Public Class piechart
 
             If e.X = mouseX(i) And mouseY(i) < e.Y < mAY(i) Then
 
+                RaiseEvent click_slice()
+
+                Exit While
 
             End If
 

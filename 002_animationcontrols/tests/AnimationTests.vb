@@ -81,4 +81,17 @@ Public Class AnimationTests
             Assert.Equal(Color.White.ToArgb, pixels.GetPixel(50, 50).ToArgb)
         Next
     End Sub
+
+    <Fact>
+    Sub PiechartRaisesClickSliceOnceForAClickOnTheChart()
+        Dim pie = Chart()
+        Dim clicks = 0
+        AddHandler pie.click_slice, Sub() clicks += 1
+        Painted(pie)
+        ' Half the width is the table's entry for 60 degrees (and for 300).
+        Raise(pie, "OnMouseClick", New MouseEventArgs(MouseButtons.Left, 1, 100, 50, 0))
+        Assert.Equal(1, clicks)
+        Raise(pie, "OnMouseClick", New MouseEventArgs(MouseButtons.Left, 1, 1, 50, 0))
+        Assert.Equal(1, clicks)
+    End Sub
 End Class

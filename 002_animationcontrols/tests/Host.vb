@@ -34,6 +34,14 @@ Public MustInherit Class Host
         Return bmp
     End Function
 
+    ''' <summary>
+    ''' Gradients and antialiased edges land near a colour rather than on it.
+    ''' </summary>
+    Protected Shared Sub AssertNear(expected As Color, actual As Color)
+        Dim off = Math.Max(Math.Abs(CInt(expected.R) - actual.R), Math.Max(Math.Abs(CInt(expected.G) - actual.G), Math.Abs(CInt(expected.B) - actual.B)))
+        Assert.True(off <= 24, $"expected near {expected}, got {actual}")
+    End Sub
+
     Public Sub Dispose() Implements IDisposable.Dispose
         forms.ForEach(Sub(form) form.Dispose())
     End Sub

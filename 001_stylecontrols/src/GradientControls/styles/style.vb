@@ -61,8 +61,8 @@ Namespace GradientControls.styles
         ''' <param name="GradientPosition">A list of decimal positions the gradients are located in</param>
         ''' <param name="angle">The rotation of the gradient</param>
         Public Sub New(ByVal GradientColor As List(Of Color), ByVal GradientPosition As List(Of Single), Optional ByVal angle As Integer = 90)
-            GradientColorArray = New List(Of Color)(0)
-            GradientPositions = New List(Of Single)(0)
+            GradientColorArray = GradientColor
+            GradientPositions = GradientPosition
             GradientAngle = angle
         End Sub
 

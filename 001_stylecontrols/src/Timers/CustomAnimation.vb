@@ -58,7 +58,7 @@ Public Class CustomAnimation
     ''' <param name="changeG">defines the value to increase or decrease the G value by</param>
     ''' <param name="changeB">define the value to increase or decrease the B value by</param>
     ''' <param name="ControlColor">control's Color value</param>
-    Public Sub color(ByVal changeR As Integer, ByVal changeG As Integer, ByVal changeB As Integer, ByVal ControlColor As System.Drawing.Color)
+    Public Sub color(ByVal changeR As Integer, ByVal changeG As Integer, ByVal changeB As Integer, ByRef ControlColor As System.Drawing.Color)
         ' Each channel changes only when the result stays within 0 to 255; otherwise that channel
         ' is left as it was. FromArgb with three values sets alpha to 255.
         If ControlColor.R + changeR < 256 And ControlColor.R + changeR >= 0 Then

@@ -27,4 +27,22 @@ Public Class ImagingTests
 
         Assert.Null(New ColorReplacer().RunReplace(False))
     End Sub
+
+    <Fact>
+    Sub ColorPickerShowsItsSlidersAndPreviewsTheirColour()
+        Dim picker = Hosted(New ColorPicker)
+        Raise(picker.Button1, "OnClick")
+        Assert.True(picker.TableLayoutPanel1.Visible)
+        Raise(picker.Button1, "OnClick")
+        Assert.False(picker.TableLayoutPanel1.Visible)
+
+        picker.r.Value = 10
+        Raise(picker.r, "OnScroll")
+        Assert.Equal(Color.FromArgb(10, 0, 0), picker.PictureBox1.BackColor)
+        picker.g.Value = 20
+        Raise(picker.g, "OnScroll")
+        picker.b.Value = 30
+        Raise(picker.b, "OnScroll")
+        Assert.Equal(Color.FromArgb(10, 20, 30), picker.PictureBox1.BackColor)
+    End Sub
 End Class

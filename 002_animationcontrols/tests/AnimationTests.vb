@@ -3,21 +3,8 @@ Public Class AnimationTests
 
     <Fact>
     Sub PictureboxShowsTheImagesFromTheEndBackwardAfterTheFirst()
-        Dim shown As New List(Of String)
         Dim box = Hosted(New animation_controls.picturebox With {.images = "a#b#c", .enable = True, .interval = 5})
-        ' Mono's PictureBox refuses a new ImageLocation while the last one still loads.
-        Dim loaded As Boolean
-        AddHandler box.PictureBox1.LoadCompleted, Sub() loaded = True
-        box.Timer1.Enabled = False
-        For i = 1 To 4
-            loaded = False
-            Raise(box.Timer1, "OnTick")
-            shown.Add(box.PictureBox1.ImageLocation)
-            Dim until = Now.AddSeconds(5)
-            While Not loaded AndAlso Now < until
-                Application.DoEvents()
-            End While
-        Next
+        Dim shown = ShownImages(box.Timer1, box.PictureBox1, 4)
         Assert.Equal({"a", "c", "b", "a"}, shown)
         Assert.Equal(5, box.Timer1.Interval)
 

@@ -35,6 +35,34 @@ Public MustInherit Class Host
     End Function
 
     ''' <summary>
+    ''' Lets the form's message loop run until done, at most for the given seconds.
+    ''' </summary>
+    Protected Shared Sub Pump(done As Func(Of Boolean), Optional seconds As Double = 5)
+        Dim until = Now.AddSeconds(seconds)
+        While Not done() AndAlso Now < until
+            Application.DoEvents()
+        End While
+    End Sub
+
+    ''' <summary>
+    ''' Ticks timer and reads box.ImageLocation after each tick. Mono's PictureBox refuses a new
+    ''' ImageLocation while the last one still loads, so each load is waited for.
+    ''' </summary>
+    Protected Shared Function ShownImages(timer As Timer, box As System.Windows.Forms.PictureBox, ticks As Integer) As List(Of String)
+        Dim shown As New List(Of String)
+        Dim loaded As Boolean
+        AddHandler box.LoadCompleted, Sub() loaded = True
+        timer.Enabled = False
+        For i = 1 To ticks
+            loaded = False
+            Raise(timer, "OnTick")
+            shown.Add(box.ImageLocation)
+            Pump(Function() loaded)
+        Next
+        Return shown
+    End Function
+
+    ''' <summary>
     ''' Gradients and antialiased edges land near a colour rather than on it.
     ''' </summary>
     Protected Shared Sub AssertNear(expected As Color, actual As Color)

@@ -5,15 +5,6 @@ Public Class TimerTests
         Return Hosted(New Control With {.Bounds = New Rectangle(20, 30, 84, 40)})
     End Function
 
-    Private Shared Function Ticked(timer As Timer, target As Control, ticks As Integer) As List(Of Rectangle)
-        Dim bounds As New List(Of Rectangle)
-        For i = 1 To ticks
-            Raise(timer, "OnTick")
-            bounds.Add(target.Bounds)
-        Next
-        Return bounds
-    End Function
-
     <Fact>
     Sub ShrinkTimerShrinksAboutTheCentreUntilTheMinimum()
         Dim control = Target()

@@ -33,13 +33,8 @@ Public Class AnimationTests
     Sub ShrinkTimerShrinksAboutTheCentreUntilTheEndSize()
         Dim target = Hosted(New Label With {.Bounds = New Rectangle(10, 20, 20, 14)})
         Dim timer As New animation.controls.shrinkTimer With {.TargetControl = target, .shrink_width = 16, .shrink_height = 12}
-        Dim bounds As New List(Of Rectangle)
-        For i = 1 To 4
-            Raise(timer, "OnTick")
-            bounds.Add(target.Bounds)
-        Next
         Assert.Equal({New Rectangle(11, 21, 18, 12), New Rectangle(12, 22, 16, 10),
-                      New Rectangle(13, 22, 14, 10), New Rectangle(13, 22, 14, 10)}, bounds)
+                      New Rectangle(13, 22, 14, 10), New Rectangle(13, 22, 14, 10)}, Ticked(timer, target, 4))
     End Sub
 
     Private Function Chart() As piechart

@@ -35,6 +35,18 @@ Public MustInherit Class Host
     End Function
 
     ''' <summary>
+    ''' Ticks timer and reads the bounds of its target after each tick.
+    ''' </summary>
+    Protected Shared Function Ticked(timer As Timer, target As Control, ticks As Integer) As List(Of Rectangle)
+        Dim bounds As New List(Of Rectangle)
+        For i = 1 To ticks
+            Raise(timer, "OnTick")
+            bounds.Add(target.Bounds)
+        Next
+        Return bounds
+    End Function
+
+    ''' <summary>
     ''' Lets the form's message loop run until done, at most for the given seconds.
     ''' </summary>
     Protected Shared Sub Pump(done As Func(Of Boolean), Optional seconds As Double = 5)

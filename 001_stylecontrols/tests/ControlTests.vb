@@ -55,12 +55,7 @@ Public Class ControlTests
     <Fact>
     Sub ScrollingTextDropsACharacterEachTickAndRefillsFromText()
         Dim scroller = Hosted(New scrolling_text With {.Initial_Text = "ab", .Text = "xyz"})
-        Dim shown As New List(Of String)
-        For i = 1 To 4
-            Raise(scroller.Timer1, "OnTick")
-            shown.Add(scroller.Initial_Text)
-        Next
-        Assert.Equal({"b", "", "xyz", "yz"}, shown)
+        Assert.Equal({"b", "", "xyz", "yz"}, Ticked(scroller.Timer1, Function() scroller.Initial_Text, 4))
 
         scroller.Run = False
         Pump(Function() False, 0.3)

@@ -59,11 +59,12 @@ Public Class GradientTests
     <Fact>
     Sub CustomButtonAnimatesOnTheMouse()
         Dim button = Hosted(New CustomButton)
+        Dim click As New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0)
         Raise(button, "OnMouseEnter")
         Assert.Equal({Color.LightGray, Color.Black}, button.GradientColorArray)
-        Raise(button, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
+        Raise(button, "OnMouseDown", click)
         Assert.Equal(270, button.GradientAngle)
-        Raise(button, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
+        Raise(button, "OnMouseUp", click)
         Assert.Equal(90, button.GradientAngle)
         Assert.Equal(Color.LightGray, button.GradientColorArray(0))
         Raise(button, "OnMouseLeave")
@@ -71,7 +72,7 @@ Public Class GradientTests
 
         button.DoAnimate = False
         Raise(button, "OnMouseEnter")
-        Raise(button, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
+        Raise(button, "OnMouseDown", click)
         Assert.Equal({Color.Gray, Color.Black}, button.GradientColorArray)
         Assert.Equal(90, button.GradientAngle)
     End Sub

@@ -10,7 +10,7 @@ Public Class TimerTests
         Dim control = Target()
         Dim timer As New ShrinkTimer With {.TargetControl = control, .MinimumWidth = 80, .MinimumHeight = 38}
         Assert.Equal({New Rectangle(21, 31, 82, 38), New Rectangle(22, 32, 80, 36),
-                      New Rectangle(23, 32, 78, 36), New Rectangle(23, 32, 78, 36)}, Ticked(timer, control, 4))
+                      New Rectangle(23, 32, 78, 36), New Rectangle(23, 32, 78, 36)}, Ticked(timer, Function() control.Bounds, 4))
     End Sub
 
     <Fact>
@@ -18,14 +18,14 @@ Public Class TimerTests
         Dim control = Target()
         Dim timer As New GrowTimer With {.TargetControl = control, .MaxWidth = 88, .MaxHeight = 42}
         Assert.Equal({New Rectangle(19, 29, 86, 42), New Rectangle(18, 28, 88, 44),
-                      New Rectangle(17, 28, 90, 44), New Rectangle(17, 28, 90, 44)}, Ticked(timer, control, 4))
+                      New Rectangle(17, 28, 90, 44), New Rectangle(17, 28, 90, 44)}, Ticked(timer, Function() control.Bounds, 4))
     End Sub
 
     <Fact>
     Sub FlipTimerNarrowsToNothingAndBack()
         Dim control = Target()
         Dim timer As New FlipTimer With {.TargetControl = control, .Flip_Width = True, .Flip_Height = True}
-        Dim seen = Ticked(timer, control, 200)
+        Dim seen = Ticked(timer, Function() control.Bounds, 200)
         Assert.Equal(0, seen.Min(Function(r) r.Width))
         Assert.Equal(0, seen.Min(Function(r) r.Height))
         Assert.Equal(New Rectangle(20, 30, 84, 40), control.Bounds)

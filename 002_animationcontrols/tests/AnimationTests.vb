@@ -16,12 +16,7 @@ Public Class AnimationTests
     <Fact>
     Sub ScrollingTextDropsACharacterEachTickAndRestartsWhenEmpty()
         Dim scroller = Hosted(New scrolling_text With {.scrolltext = "abc", .enable = True})
-        Dim shown As New List(Of String)
-        For i = 1 To 5
-            Raise(scroller.Timer1, "OnTick")
-            shown.Add(scroller.Label1.Text)
-        Next
-        Assert.Equal({"abc", "bc", "c", "", "abc"}, shown)
+        Assert.Equal({"abc", "bc", "c", "", "abc"}, Ticked(scroller.Timer1, Function() scroller.Label1.Text, 5))
 
         Raise(scroller.Timer1, "OnTick")
         scroller.enable = False
@@ -34,7 +29,7 @@ Public Class AnimationTests
         Dim target = Hosted(New Label With {.Bounds = New Rectangle(10, 20, 20, 14)})
         Dim timer As New animation.controls.shrinkTimer With {.TargetControl = target, .shrink_width = 16, .shrink_height = 12}
         Assert.Equal({New Rectangle(11, 21, 18, 12), New Rectangle(12, 22, 16, 10),
-                      New Rectangle(13, 22, 14, 10), New Rectangle(13, 22, 14, 10)}, Ticked(timer, target, 4))
+                      New Rectangle(13, 22, 14, 10), New Rectangle(13, 22, 14, 10)}, Ticked(timer, Function() target.Bounds, 4))
     End Sub
 
     Private Function Chart() As piechart

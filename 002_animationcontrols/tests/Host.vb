@@ -35,15 +35,15 @@ Public MustInherit Class Host
     End Function
 
     ''' <summary>
-    ''' Ticks timer and reads the bounds of its target after each tick.
+    ''' Ticks timer and reads a value after each tick.
     ''' </summary>
-    Protected Shared Function Ticked(timer As Timer, target As Control, ticks As Integer) As List(Of Rectangle)
-        Dim bounds As New List(Of Rectangle)
+    Protected Shared Function Ticked(Of T)(timer As Timer, read As Func(Of T), ticks As Integer) As List(Of T)
+        Dim values As New List(Of T)
         For i = 1 To ticks
             Raise(timer, "OnTick")
-            bounds.Add(target.Bounds)
+            values.Add(read())
         Next
-        Return bounds
+        Return values
     End Function
 
     ''' <summary>

@@ -16,6 +16,8 @@ Public Class ControlTests
                                                                      finished = True
                                                                  End Sub
         browser.UrlContainer.Text = "about:blank"
+        ' A second click while the first run is still busy is let go.
+        Raise(browser.NavigationButton, "OnClick")
         Raise(browser.NavigationButton, "OnClick")
         Pump(Function() finished)
         Assert.Null(failure)
@@ -31,7 +33,8 @@ Public Class ControlTests
         Dim animator = Hosted(New animator With {.images = "a#b#c"})
         Assert.Equal({"a", "b", "c", "a"}, ShownImages(animator.Timer1, animator.PictureBox1, 4))
         animator.images = "d#e"
-        Assert.Equal({"b"}, ShownImages(animator.Timer1, animator.PictureBox1, 1))
+        Assert.Equal({"b", "c"}, ShownImages(animator.Timer1, animator.PictureBox1, 2))
+        ' The index is now past the end of the shorter list and starts again at its first entry.
         animator.enable = False
         Assert.Equal({"d"}, ShownImages(animator.Timer1, animator.PictureBox1, 1))
     End Sub

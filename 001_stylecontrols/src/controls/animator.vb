@@ -106,8 +106,9 @@ Public Class animator
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
         Try
             ' While all_pics is Nothing this line throws, and the empty Catch turns the tick into
-            ' a no-op.
-            If pic_num = all_pics.Count Then
+            ' a no-op. An index at or past the end, also after a shorter list is read, starts again
+            ' at 0.
+            If pic_num >= all_pics.Count Then
                 pic_num = 0
             End If
             PictureBox1.ImageLocation = all_pics(pic_num)

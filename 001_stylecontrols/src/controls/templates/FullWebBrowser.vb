@@ -15,8 +15,8 @@ Namespace controls.templates
 
         Private Sub CustomButton3_Click(sender As Object, e As System.EventArgs) Handles NavigationButton.Click
             ' RunWorkerAsync throws InvalidOperationException while the worker is busy, so a
-            ' second click before DoWork ends raises it.
-            BackgroundWorker1.RunWorkerAsync()
+            ' second click before DoWork ends is let go; the running navigation reads the box then.
+            If Not BackgroundWorker1.IsBusy Then BackgroundWorker1.RunWorkerAsync()
         End Sub
 
         Private Sub BackgroundWorker1_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker1.DoWork

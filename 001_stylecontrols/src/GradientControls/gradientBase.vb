@@ -23,16 +23,17 @@ Namespace GradientControls
                 Return s
             End Get
             Set(value As style)
-                ' The style is stored as is and its lists are shared, not copied. Later edits to
-                ' the style's lists show up here on the next repaint. A Nothing style ends up in
-                ' the Catch, with s replaced but nothing else changed.
+                ' The style is stored as is, but its lists are copied, so that edits to the
+                ' control's lists (such as CustomButton's mouse handlers) leave a shared style
+                ' unchanged. A Nothing style ends up in the Catch, with s replaced but nothing else
+                ' changed.
                 s = value
                 Try
                     If s.GradientAngle <> 0 Or s.GradientAngle = 0 Then GradientAngle() = s.GradientAngle
                     ' Lists with fewer than two entries are skipped, so the control keeps its
                     ' current gradient.
-                    If s.GradientColorArray.Count >= 2 Then GradientColorArray = s.GradientColorArray
-                    If s.GradientPositions.Count >= 2 Then GradientPositions = s.GradientPositions
+                    If s.GradientColorArray.Count >= 2 Then GradientColorArray = New List(Of Color)(s.GradientColorArray)
+                    If s.GradientPositions.Count >= 2 Then GradientPositions = New List(Of Single)(s.GradientPositions)
                 Catch ex As Exception
 
                 End Try
@@ -153,10 +154,10 @@ Namespace GradientControls
                     GradientAngle)
             Dim gb As New SolidBrush(ForeColor)
             Try
-                ' With fewer than two colors or positions, the brush stays a flat BackColor fill.
-                ' ColorBlend also needs equal-length arrays, with the first position 0 and the
-                ' last 1. Otherwise the assignment throws and the Catch skips all painting.
-                If GradientColorArray.Count >= 2 And GradientPositions.Count >= 2 Then
+                ' With fewer than two colors, the brush stays a flat BackColor fill. ColorBlend
+                ' also needs one position per color, the first 0 and the last 1, so lists that
+                ' break this get the flat fill too.
+                If GradientColorArray.Count >= 2 AndAlso GradientPositions.Count = GradientColorArray.Count AndAlso GradientPositions.First = 0 AndAlso GradientPositions.Last = 1 Then
                     cb.Colors = GradientColorArray.ToArray
                     cb.Positions = GradientPositions.ToArray
                     gbg.InterpolationColors = cb
@@ -168,9 +169,15 @@ Namespace GradientControls
                 g.ExcludeClip(rc)
                 ' Under the reduced clip this paints only the frame. With BorderSize 0, rc covers
                 ' the whole control and nothing is filled.
-                g.FillRectangle(New SolidBrush(BorderColor), e.ClipRectangle)
+                Using border As New SolidBrush(BorderColor)
+                    g.FillRectangle(border, e.ClipRectangle)
+                End Using
             Catch ex As Exception
 
+            Finally
+                SF.Dispose()
+                gbg.Dispose()
+                gb.Dispose()
             End Try
         End Sub
 

@@ -93,13 +93,14 @@ Partial Public Class ColorReplacer
     ''' <param name="SaveTo">if save is true, will save the image under that location and name</param>
     ''' <returns>returns the edited image, or the original image if replacing fails</returns>
     Public Function RunReplace(ByVal save As Boolean, Optional ByVal SaveTo As String = "") As Image
+        Dim bmp As Bitmap = Nothing
         Try
             ' EditedPoints is replaced on every run, so it only holds the points of the latest
             ' replace.
             EditedPoints = PixelSearch()
             Dim i As Integer = 0
             'loads the image as bitmap
-            Dim bmp As New Bitmap(Me.image)
+            bmp = New Bitmap(Me.image)
             ' Every point must lie inside the bitmap, or SetPixel throws and the original image is
             ' returned.
             While Not i = EditedPoints.Count
@@ -110,9 +111,9 @@ Partial Public Class ColorReplacer
                 i = i + 1
                 'checks if image has been edited
             End While
-            ' A save needs save set to True and more than one edited point; with the default empty
+            ' A save needs save set to True and at least one edited point; with the default empty
             ' SaveTo the save throws and the edits are discarded.
-            If EditedPoints.Count > 1 = True And save = True Then
+            If EditedPoints.Count > 0 = True And save = True Then
                 'if user wants to save image
                 bmp.Save(SaveTo)
             End If
@@ -121,6 +122,7 @@ Partial Public Class ColorReplacer
         Catch ex As Exception
             ' Any failure, including an unset image, returns the stored image unchanged rather
             ' than a partial edit.
+            If bmp IsNot Nothing Then bmp.Dispose()
             Return Me.image
         End Try
     End Function

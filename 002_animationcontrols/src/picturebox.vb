@@ -95,8 +95,8 @@ Public Class picturebox
         If enable = True AndAlso all_pics IsNot Nothing Then
 
             ' The interval is applied on each running tick. It must be at least 1, since the
-            ' Windows Forms timer rejects smaller values.
-            Timer1.Interval = time
+            ' Windows Forms timer rejects smaller values, so an unset interval keeps the timer's own.
+            If time > 0 Then Timer1.Interval = time
 
             ' Images are shown from the end of the list backward, after index 0: for "a#b#c" the
             ' order is a, c, b, a, c.

@@ -8,6 +8,10 @@ Public Class AnimationTests
         Assert.Equal({"a", "c", "b", "a"}, shown)
         Assert.Equal(5, box.Timer1.Interval)
 
+        ' With no interval set, the timer keeps its own.
+        Dim unset = Hosted(New animation_controls.picturebox With {.images = "a", .enable = True})
+        Assert.Equal({"a"}, ShownImages(unset.Timer1, unset.PictureBox1, 1))
+
         Dim idle = Hosted(New animation_controls.picturebox With {.images = "a#b#c", .enable = False})
         Raise(idle.Timer1, "OnTick")
         Assert.True(String.IsNullOrEmpty(idle.PictureBox1.ImageLocation))

@@ -691,6 +691,8 @@ Public Class piechart
                 ' whole client area, so a control that is not square draws an ellipse.
                 graph.FillPie(color, 0, 0, Width, Height, 0, angle)
 
+                color.Dispose()
+
             End If
 
             If catagory2_Name <> Nothing AndAlso catagory2_value <> Nothing Then
@@ -711,6 +713,8 @@ Public Class piechart
                 starta(1) = angle
 
                 graph.FillPie(color, 0, 0, Width, Height, start, angle)
+
+                color.Dispose()
 
                 ' If the values total more than master_value, start passes 360 and later slices
                 ' paint over earlier ones.
@@ -736,6 +740,8 @@ Public Class piechart
 
                 graph.FillPie(color, 0, 0, Width, Height, start, angle)
 
+                color.Dispose()
+
                 start += angle
 
             End If
@@ -757,6 +763,8 @@ Public Class piechart
                 starta(3) = angle
 
                 graph.FillPie(color, 0, 0, Width, Height, start, angle)
+
+                color.Dispose()
 
                 start += angle
 
@@ -780,6 +788,8 @@ Public Class piechart
 
                 graph.FillPie(color, 0, 0, Width, Height, start, angle)
 
+                color.Dispose()
+
                 start += angle
 
             End If
@@ -800,6 +810,8 @@ Public Class piechart
                 starta(5) = angle
 
                 graph.FillPie(color, 0, 0, Width, Height, start, angle)
+
+                color.Dispose()
 
                 start += angle
 
@@ -822,6 +834,8 @@ Public Class piechart
 
                 graph.FillPie(color, 0, 0, Width, Height, start, angle)
 
+                color.Dispose()
+
                 start += angle
 
             End If
@@ -842,6 +856,8 @@ Public Class piechart
                 starta(7) = angle
 
                 graph.FillPie(color, 0, 0, Width, Height, start, angle)
+
+                color.Dispose()
 
                 start += angle
 
@@ -864,6 +880,8 @@ Public Class piechart
 
                 graph.FillPie(color, 0, 0, Width, Height, start, angle)
 
+                color.Dispose()
+
                 start += angle
 
             End If
@@ -885,6 +903,8 @@ Public Class piechart
 
                 graph.FillPie(color, 0, 0, Width, Height, start, angle)
 
+                color.Dispose()
+
                 start += angle
 
             End If
@@ -896,16 +916,16 @@ Public Class piechart
 
         Try
 
-            ' Runs over degrees 0 through 358.
-            While a <> 359
+            ' Runs over degrees 0 through 359.
+            While a <> 360
 
-                If starta(9) < a < enda(9) Then
+                If enda(9) <= a And a < enda(9) + starta(9) Then
 
-                    ' Point at distance Width from the control origin at angle a, with degrees
-                    ' converted to radians: a = 90 gives x 0 and y equal to Width.
-                    x(a) = (Width * Math.Cos(a * Math.PI / 180))
+                    ' Point on the pie's edge at angle a, measured from the pie's centre, with
+                    ' degrees converted to radians: a = 90 gives the middle of the bottom edge.
+                    x(a) = (Width / 2 + Width / 2 * Math.Cos(a * Math.PI / 180))
 
-                    y(a) = (Width * Math.Sin(a * Math.PI / 180))
+                    y(a) = (Height / 2 + Height / 2 * Math.Sin(a * Math.PI / 180))
 
                     sl(a) = "catagory10"
 
@@ -914,93 +934,93 @@ Public Class piechart
 
                 ' The checks run from category 10 down to 1, so when more than one matches a
                 ' degree, the one checked last overwrites x, y and sl.
-                If starta(8) < a < enda(8) Then
+                If enda(8) <= a And a < enda(8) + starta(8) Then
 
-                    x(a) = (Width * Math.Cos(a * Math.PI / 180))
+                    x(a) = (Width / 2 + Width / 2 * Math.Cos(a * Math.PI / 180))
 
-                    y(a) = (Width * Math.Sin(a * Math.PI / 180))
+                    y(a) = (Height / 2 + Height / 2 * Math.Sin(a * Math.PI / 180))
 
                     sl(a) = "catagory9"
 
                 End If
 
-                If starta(7) < a < enda(7) Then
+                If enda(7) <= a And a < enda(7) + starta(7) Then
 
-                    x(a) = (Width * Math.Cos(a * Math.PI / 180))
+                    x(a) = (Width / 2 + Width / 2 * Math.Cos(a * Math.PI / 180))
 
-                    y(a) = (Width * Math.Sin(a * Math.PI / 180))
+                    y(a) = (Height / 2 + Height / 2 * Math.Sin(a * Math.PI / 180))
 
                     sl(a) = "catagory8"
 
                 End If
 
-                If starta(6) < a < enda(6) Then
+                If enda(6) <= a And a < enda(6) + starta(6) Then
 
-                    x(a) = (Width * Math.Cos(a * Math.PI / 180))
+                    x(a) = (Width / 2 + Width / 2 * Math.Cos(a * Math.PI / 180))
 
-                    y(a) = (Width * Math.Sin(a * Math.PI / 180))
+                    y(a) = (Height / 2 + Height / 2 * Math.Sin(a * Math.PI / 180))
 
                     sl(a) = "catagory7"
 
                 End If
 
-                If starta(5) < a < enda(5) Then
+                If enda(5) <= a And a < enda(5) + starta(5) Then
 
-                    x(a) = (Width * Math.Cos(a * Math.PI / 180))
+                    x(a) = (Width / 2 + Width / 2 * Math.Cos(a * Math.PI / 180))
 
-                    y(a) = (Width * Math.Sin(a * Math.PI / 180))
+                    y(a) = (Height / 2 + Height / 2 * Math.Sin(a * Math.PI / 180))
 
                     sl(a) = "catagory6"
 
                 End If
 
-                If starta(4) < a < enda(4) Then
+                If enda(4) <= a And a < enda(4) + starta(4) Then
 
-                    x(a) = (Width * Math.Cos(a * Math.PI / 180))
+                    x(a) = (Width / 2 + Width / 2 * Math.Cos(a * Math.PI / 180))
 
-                    y(a) = (Width * Math.Sin(a * Math.PI / 180))
+                    y(a) = (Height / 2 + Height / 2 * Math.Sin(a * Math.PI / 180))
 
                     sl(a) = "catagory5"
 
                 End If
 
-                If starta(3) < a < enda(3) Then
+                If enda(3) <= a And a < enda(3) + starta(3) Then
 
-                    x(a) = (Width * Math.Cos(a * Math.PI / 180))
+                    x(a) = (Width / 2 + Width / 2 * Math.Cos(a * Math.PI / 180))
 
-                    y(a) = (Width * Math.Sin(a * Math.PI / 180))
+                    y(a) = (Height / 2 + Height / 2 * Math.Sin(a * Math.PI / 180))
 
                     sl(a) = "catagory4"
 
                 End If
 
-                If starta(2) < a < enda(2) Then
+                If enda(2) <= a And a < enda(2) + starta(2) Then
 
-                    x(a) = (Width * Math.Cos(a * Math.PI / 180))
+                    x(a) = (Width / 2 + Width / 2 * Math.Cos(a * Math.PI / 180))
 
-                    y(a) = (Width * Math.Sin(a * Math.PI / 180))
+                    y(a) = (Height / 2 + Height / 2 * Math.Sin(a * Math.PI / 180))
 
                     sl(a) = "catagory3"
 
                 End If
 
-                If starta(1) < a < enda(1) Then
+                If enda(1) <= a And a < enda(1) + starta(1) Then
 
-                    x(a) = (Width * Math.Cos(a * Math.PI / 180))
+                    x(a) = (Width / 2 + Width / 2 * Math.Cos(a * Math.PI / 180))
 
-                    y(a) = (Width * Math.Sin(a * Math.PI / 180))
+                    y(a) = (Height / 2 + Height / 2 * Math.Sin(a * Math.PI / 180))
 
                     sl(a) = "catagory2"
 
                 End If
 
-                If -1 < a < enda(0) Then
+                If enda(0) <= a And a < enda(0) + starta(0) Then
 
-                    x(a) = (Width * Math.Cos(a * Math.PI / 180))
+                    x(a) = (Width / 2 + Width / 2 * Math.Cos(a * Math.PI / 180))
 
-                    y(a) = (Width * Math.Sin(a * Math.PI / 180))
+                    y(a) = (Height / 2 + Height / 2 * Math.Sin(a * Math.PI / 180))
 
-                    sl(a) = "catagory2"
+                    sl(a) = "catagory1"
 
                 End If
 

@@ -36,10 +36,10 @@ Public Class AnimationTests
                       New Rectangle(13, 22, 14, 10), New Rectangle(13, 22, 14, 10)}, Ticked(timer, Function() target.Bounds, 4))
     End Sub
 
-    Private Function Chart() As piechart
+    Private Function Chart(Optional first As String = "first", Optional rest As String = "rest", Optional restValue As Integer = 75) As piechart
         Return Hosted(New piechart With {.master_value = 100, .BackColor = Color.White,
-                      .catagory1_Name = "first", .catagory1_value = 25, .catagory1_color = Color.Red,
-                      .catagory2_Name = "rest", .catagory2_value = 75, .catagory2_color = Color.Blue}, New Size(200, 200))
+                      .catagory1_Name = first, .catagory1_value = 25, .catagory1_color = Color.Red,
+                      .catagory2_Name = rest, .catagory2_value = restValue, .catagory2_color = Color.Blue}, New Size(200, 200))
     End Function
 
     <Fact>
@@ -64,15 +64,17 @@ Public Class AnimationTests
     End Sub
 
     <Fact>
-    Sub PiechartRaisesClickSliceOnceForAClickOnTheChart()
-        Dim pie = Chart()
-        Dim clicks = 0
-        AddHandler pie.click_slice, Sub() clicks += 1
-        Painted(pie)
-        ' Half the width is the table's entry for 60 degrees (and for 300).
-        Raise(pie, "OnMouseClick", New MouseEventArgs(MouseButtons.Left, 1, 100, 50, 0))
-        Assert.Equal(1, clicks)
-        Raise(pie, "OnMouseClick", New MouseEventArgs(MouseButtons.Left, 1, 1, 50, 0))
-        Assert.Equal(1, clicks)
+    Sub PiechartRaisesClickSliceForAClickOnADrawnSlice()
+        ' Each chart draws a single quarter, in the lower right: the first category, or the
+        ' second one when the first has no name.
+        For Each pie In {Chart(rest:=""), Chart(first:="", restValue:=25)}
+            Dim clicks = 0
+            AddHandler pie.click_slice, Sub() clicks += 1
+            Painted(pie)
+            Raise(pie, "OnMouseClick", New MouseEventArgs(MouseButtons.Left, 1, 150, 150, 0))
+            Assert.Equal(1, clicks)
+            Raise(pie, "OnMouseClick", New MouseEventArgs(MouseButtons.Left, 1, 52, 52, 0))
+            Assert.Equal(1, clicks)
+        Next
     End Sub
 End Class

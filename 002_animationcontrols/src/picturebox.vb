@@ -76,7 +76,7 @@ Public Class picturebox
 
     End Property
 
-    Private Sub Class1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub picturebox_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         If pictures <> "" Then
 

@@ -84,7 +84,7 @@ Public Class animator
     ''' just a way to make sure that the picture box isn't without pictures when
     ''' first set to enable.
     ''' </summary>
-    Private Sub Class1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub animator_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         im_change()
     End Sub
     ''' <summary>

@@ -44,7 +44,7 @@ Namespace GradientControls.styles
         ''' Pressing reverses the gradient direction to give a pushed-in look. MouseUp and
         ''' MouseLeave set it back to 90.
         ''' </summary>
-        Private Sub GradientBase1_MouseDown(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseDown
+        Private Sub CustomButton_MouseDown(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseDown
             If DoAnimate = True Then
                 GradientAngle() = 270
                 GradientColorArray(0) = Color.Gray
@@ -54,7 +54,7 @@ Namespace GradientControls.styles
         ''' <summary>
         ''' Entering and hovering both lighten the top color. Leaving restores Gray.
         ''' </summary>
-        Private Sub GradientBase1_MouseEnter(sender As Object, e As System.EventArgs) Handles Me.MouseEnter
+        Private Sub CustomButton_MouseEnter(sender As Object, e As System.EventArgs) Handles Me.MouseEnter
             If DoAnimate = True Then
                 GradientColorArray(0) = Color.LightGray
                 GradientAngle() = 90
@@ -62,7 +62,7 @@ Namespace GradientControls.styles
             End If
         End Sub
 
-        Private Sub GradientBase1_MouseHover(sender As Object, e As System.EventArgs) Handles Me.MouseHover
+        Private Sub CustomButton_MouseHover(sender As Object, e As System.EventArgs) Handles Me.MouseHover
             If DoAnimate = True Then
                 GradientColorArray(0) = Color.LightGray
                 GradientColorArray(1) = Color.Black
@@ -72,7 +72,7 @@ Namespace GradientControls.styles
             End If
         End Sub
 
-        Private Sub GradientBase1_MouseLeave(sender As Object, e As System.EventArgs) Handles Me.MouseLeave
+        Private Sub CustomButton_MouseLeave(sender As Object, e As System.EventArgs) Handles Me.MouseLeave
             If DoAnimate = True Then
                 GradientColorArray(0) = Color.Gray
                 GradientColorArray(1) = Color.Black
@@ -83,7 +83,7 @@ Namespace GradientControls.styles
         ''' <summary>
         ''' Release returns to the hover look because the pointer is still over the button.
         ''' </summary>
-        Private Sub GradientBase1_MouseUp(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseUp
+        Private Sub CustomButton_MouseUp(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseUp
             If DoAnimate = True Then
                 GradientColorArray(0) = Color.LightGray
                 GradientColorArray(1) = Color.Black

@@ -5,15 +5,15 @@ Namespace controls.templates
     <ComponentModel.Description("An editable web browser with navigation buttons and a box for an url.")> _
     Public Class FullWebBrowser
 
-        Private Sub CustomButton1_Click(sender As Object, e As System.EventArgs) Handles BackButton.Click
+        Private Sub BackButton_Click(sender As Object, e As System.EventArgs) Handles BackButton.Click
             If WebBrowser.CanGoBack Then WebBrowser.GoBack()
         End Sub
 
-        Private Sub CustomButton2_Click(sender As Object, e As System.EventArgs) Handles ForwardButton.Click
+        Private Sub ForwardButton_Click(sender As Object, e As System.EventArgs) Handles ForwardButton.Click
             If WebBrowser.CanGoForward Then WebBrowser.GoForward()
         End Sub
 
-        Private Sub CustomButton3_Click(sender As Object, e As System.EventArgs) Handles NavigationButton.Click
+        Private Sub NavigationButton_Click(sender As Object, e As System.EventArgs) Handles NavigationButton.Click
             ' RunWorkerAsync throws InvalidOperationException while the worker is busy, so a
             ' second click before DoWork ends is let go; the running navigation reads the box then.
             If Not BackgroundWorker1.IsBusy Then BackgroundWorker1.RunWorkerAsync()

@@ -8,32 +8,32 @@ Namespace GradientControls
     Public Class gradientBase
         Inherits Control
 
-        Private ang As Integer = 90
+        Private gradient_angle As Integer = 90
         Private border_size As Integer
         Private border_color As Color
-        Private colo As New List(Of Color)
-        Private p As New List(Of Single)
-        Private s As New style(New List(Of Color), New List(Of Single))
+        Private gradient_colors As New List(Of Color)
+        Private gradient_positions As New List(Of Single)
+        Private gradient_style As New style(New List(Of Color), New List(Of Single))
 
         ''' <summary>
         ''' Shorthand method of setting the styling of the base
         ''' </summary>
         Property GradientStyle() As style
             Get
-                Return s
+                Return gradient_style
             End Get
             Set(value As style)
                 ' The style is stored as is, but its lists are copied, so that edits to the
                 ' control's lists (such as CustomButton's mouse handlers) leave a shared style
-                ' unchanged. A Nothing style ends up in the Catch, with s replaced but nothing else
-                ' changed.
-                s = value
+                ' unchanged. A Nothing style ends up in the Catch, with the stored style replaced but
+                ' nothing else changed.
+                gradient_style = value
                 Try
-                    If s.GradientAngle <> 0 Or s.GradientAngle = 0 Then GradientAngle() = s.GradientAngle
+                    If gradient_style.GradientAngle <> 0 Or gradient_style.GradientAngle = 0 Then GradientAngle() = gradient_style.GradientAngle
                     ' Lists with fewer than two entries are skipped, so the control keeps its
                     ' current gradient.
-                    If s.GradientColorArray.Count >= 2 Then GradientColorArray = New List(Of Color)(s.GradientColorArray)
-                    If s.GradientPositions.Count >= 2 Then GradientPositions = New List(Of Single)(s.GradientPositions)
+                    If gradient_style.GradientColorArray.Count >= 2 Then GradientColorArray = New List(Of Color)(gradient_style.GradientColorArray)
+                    If gradient_style.GradientPositions.Count >= 2 Then GradientPositions = New List(Of Single)(gradient_style.GradientPositions)
                 Catch ex As Exception
 
                 End Try
@@ -43,13 +43,13 @@ Namespace GradientControls
         <System.ComponentModel.Description("The array of positions as a decimal, E.G. 0.75, that corresponds to the gradient color of the same index in the multicolor gradient."), System.ComponentModel.Category("Appearance")> _
         Public Property GradientPositions() As List(Of Single)
             Get
-                Return p
+                Return gradient_positions
             End Get
             Set(ByVal value As List(Of Single))
 
                 ' The value must not be Nothing or empty, because Max and Min throw on both. An
                 ' out-of-range list is ignored, but Refresh still runs.
-                If value.Max <= 1 And value.Min >= 0 Then p = value
+                If value.Max <= 1 And value.Min >= 0 Then gradient_positions = value
                 Refresh()
             End Set
         End Property
@@ -57,12 +57,12 @@ Namespace GradientControls
         <System.ComponentModel.Description("A generic list of colors that make up the multicolor gradient."), System.ComponentModel.Category("Appearance")> _
         Public Property GradientColorArray() As List(Of Color)
             Get
-                Return colo
+                Return gradient_colors
             End Get
             Set(ByVal value As List(Of Color))
                 ' Stored by reference. Changing items of the returned list does not repaint; only
                 ' assigning a whole list does.
-                colo = value
+                gradient_colors = value
                 Refresh()
             End Set
         End Property
@@ -71,12 +71,12 @@ Namespace GradientControls
         <System.ComponentModel.Category("Appearance"), System.ComponentModel.DefaultValue(90), System.ComponentModel.Description("The angle to rotate the gradient.")> _
         Public Property GradientAngle() As Integer
             Get
-                Return ang
+                Return gradient_angle
             End Get
             Set(ByVal value As Integer)
                 Dim range As New Boolean
                 range = -1 < value
-                If range < 256 Then ang = value Else ang = 90
+                If range < 256 Then gradient_angle = value Else gradient_angle = 90
                 Refresh()
             End Set
         End Property
@@ -103,15 +103,15 @@ Namespace GradientControls
             End Set
         End Property
 
-        Private x1 As StringAlignment
-        Private y1 As StringAlignment
+        Private text_horizontal As StringAlignment
+        Private text_vertical As StringAlignment
         <System.ComponentModel.Description("The distance of the text from the left."), System.ComponentModel.Category("Appearance")> _
         Public Property TextAlinment_horizantal() As StringAlignment
             Get
-                Return x1
+                Return text_horizontal
             End Get
             Set(ByVal value As StringAlignment)
-                x1 = value
+                text_horizontal = value
                 Refresh()
             End Set
         End Property
@@ -119,10 +119,10 @@ Namespace GradientControls
         <System.ComponentModel.Category("Appearance"), System.ComponentModel.Description("The distance of the text from the top.")> _
         Public Property TextAlinment_vertical() As StringAlignment
             Get
-                Return y1
+                Return text_vertical
             End Get
             Set(ByVal value As StringAlignment)
-                y1 = value
+                text_vertical = value
                 Refresh()
             End Set
         End Property

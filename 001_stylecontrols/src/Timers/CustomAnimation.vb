@@ -74,15 +74,15 @@ Public Class CustomAnimation
     ''' <summary>
     ''' animates the backgroundimagle of the control
     ''' </summary>
-    Dim image As Integer = 0
+    Dim image_index As Integer = 0
     Public Sub image_animator(ByVal control As Control, ByVal imagelist As ImageList)
         ' When the index reaches the count, that call resets it without showing an image, so with
         ' 3 images the calls show 0, 1, 2, nothing, then 0 again.
-        If image < imagelist.Images.Count Then
-            control.BackgroundImage = imagelist.Images(image)
-            image = image + 1
+        If image_index < imagelist.Images.Count Then
+            control.BackgroundImage = imagelist.Images(image_index)
+            image_index = image_index + 1
         Else
-            image = 0
+            image_index = 0
         End If
     End Sub
 End Class

@@ -8,8 +8,8 @@ Namespace Timers
         Inherits Timer
 
         Private target As Control
-        Private growheight1 As Integer
-        Private growwidth1 As Integer
+        Private growheight As Integer
+        Private growwidth As Integer
 
         <ComponentModel.Description("The the control to be expanded")> _
      Property TargetControl() As Control
@@ -23,19 +23,19 @@ Namespace Timers
         <ComponentModel.Description("The desired end height in pixels")> _
    Property MaxHeight() As Integer
             Get
-                Return growheight1
+                Return growheight
             End Get
             Set(value As Integer)
-                growheight1 = value
+                growheight = value
             End Set
         End Property
         <ComponentModel.Description("The desired end width in pixels")> _
   Property MaxWidth() As Integer
             Get
-                Return growwidth1
+                Return growwidth
             End Get
             Set(value As Integer)
-                growwidth1 = value
+                growwidth = value
             End Set
         End Property
         ''' <summary>

@@ -5,11 +5,11 @@ Partial Public Class ColorReplacer
     '''<summary>
     '''defines the color to be replaced
     ''' </summary>
-    Private start As Color
+    Private current_color As Color
     '''<summary>
     '''defines the color to replace the replaced color
     ''' </summary>
-    Private last As Color
+    Private new_color As Color
     '''<summary>
     '''deals with the image that the user wants to edit
     ''' </summary>
@@ -21,25 +21,25 @@ Partial Public Class ColorReplacer
     '''<summary>
     '''used to define the color to be replaced
     ''' </summary>
-    ''' <returns>returns the current color value of start</returns>
+    ''' <returns>returns the current color value of current_color</returns>
     Public Property CurrentColor() As Color
         Get
-            Return start
+            Return current_color
         End Get
         Set(ByVal Value As Color)
-            start = Value
+            current_color = Value
         End Set
     End Property
     '''<summary>
     '''used to define the color to replace the replaced color
     ''' </summary>
-    ''' <returns>returns the current value of last, which isn't replace befor replacing</returns>
+    ''' <returns>returns the current value of new_color, which isn't replace befor replacing</returns>
     Public Property NewColor() As Color
         Get
-            Return last
+            Return new_color
         End Get
         Set(ByVal Value As Color)
-            last = Value
+            new_color = Value
         End Set
     End Property
     '''<summary>

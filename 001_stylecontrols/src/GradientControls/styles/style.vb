@@ -5,37 +5,37 @@ Namespace GradientControls.styles
     ''' Holds a set of gradient settings that gradientBase.GradientStyle copies onto a control.
     ''' </summary>
     Public Class style
-        Private p As List(Of Single)
+        Private gradient_positions As List(Of Single)
         <System.ComponentModel.Category("Appearance"), ComponentModel.Description("The array of positions as a decimal, E.G. 0.75, that corresponds to the gradient color of the same index in the multicolor gradient.")> _
         Public Property GradientPositions() As List(Of Single)
             Get
-                Return p
+                Return gradient_positions
             End Get
             Set(ByVal value As List(Of Single))
                 ' Nothing is ignored and the old list stays. An empty list is taken without a
                 ' range check, because Max and Min throw on an empty sequence.
                 If value Is Nothing Then
                 ElseIf value.Count = 0 Then
-                    p = value
+                    gradient_positions = value
                 Else
                     ' A list with any position outside 0 to 1 is dropped silently and the old list
                     ' stays. For example, {0, 0.5, 1} is kept and {0, 1.2} is ignored.
-                    If value.Max <= 1 And value.Min >= 0 Then p = value
+                    If value.Max <= 1 And value.Min >= 0 Then gradient_positions = value
                 End If
             End Set
         End Property
-        Private ang As Integer
+        Private gradient_angle As Integer
         ''' <summary>
         ''' Starts empty rather than Nothing, so callers can Add to it without a null check.
         ''' </summary>
-        Private colo As New List(Of Color)(0)
+        Private gradient_colors As New List(Of Color)(0)
         <System.ComponentModel.Category("Appearance"), ComponentModel.Description("A generic list of colors that make up the multicolor gradient.")> _
         Public Property GradientColorArray() As List(Of Color)
             Get
-                Return colo
+                Return gradient_colors
             End Get
             Set(ByVal value As List(Of Color))
-                colo = value
+                gradient_colors = value
             End Set
         End Property
 
@@ -43,12 +43,12 @@ Namespace GradientControls.styles
         <System.ComponentModel.Category("Appearance"), System.ComponentModel.DefaultValue(90), ComponentModel.Description("The angle to rotate the gradient.")> _
         Public Property GradientAngle() As Integer
             Get
-                Return ang
+                Return gradient_angle
             End Get
             Set(ByVal value As Integer)
                 Dim range As New Boolean
                 range = -1 < value
-                If range < 256 Then ang = value Else ang = 90
+                If range < 256 Then gradient_angle = value Else gradient_angle = 90
             End Set
         End Property
 

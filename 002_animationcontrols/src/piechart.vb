@@ -11,9 +11,7 @@ Public Class piechart
 
     Dim y(359) As Integer
 
-    Dim sl(359) As String
-
-    Dim start1 As Integer
+    Dim slice_name(359) As String
 
     ''' <summary>
     ''' Degree counter for the second loop in Paint. It is kept as a field and set back to 0 after
@@ -23,9 +21,9 @@ Public Class piechart
     ''' <summary>
     ''' One slot per category, at an index equal to the category number minus one.
     ''' </summary>
-    Dim enda(9) As Integer
+    Dim slice_start(9) As Integer
 
-    Dim starta(9) As Integer
+    Dim slice_sweep(9) As Integer
 
     Dim master As Integer
 
@@ -594,7 +592,7 @@ Public Class piechart
 
         Dim mouseY(y.Count - 1) As Integer
 
-        Dim mAY(359) As Integer
+        Dim mouseToBottom(359) As Integer
 
         Dim i As Integer = 0
 
@@ -618,8 +616,9 @@ Public Class piechart
 
                 mouseY(i) = y(i)
 
-                ' For each matched row, mAY holds the distance from that point to the bottom edge.
-                mAY(i) = Height - y(i)
+                ' For each matched row, mouseToBottom holds the distance from that point to the bottom
+                ' edge.
+                mouseToBottom(i) = Height - y(i)
 
             End If
 
@@ -632,7 +631,7 @@ Public Class piechart
 
         While i <> 360
 
-            If e.X = mouseX(i) And mouseY(i) < e.Y < mAY(i) Then
+            If e.X = mouseX(i) And mouseY(i) < e.Y < mouseToBottom(i) Then
 
                 RaiseEvent click_slice()
 
@@ -668,24 +667,23 @@ Public Class piechart
                 ' Example: value 25 with master_value 100 gives 0.25 * 360 = 90 degrees. With
                 ' master_value 0 the quotient is infinite or NaN, the Integer conversion throws,
                 ' and the Catch ends drawing for all categories.
-                Dim x As Double = catagory1_value / master_value
+                Dim share As Double = catagory1_value / master_value
 
-                x *= 360
+                share *= 360
 
                 ' The conversion rounds to the nearest whole degree with ties to even, so the
                 ' rounded sweeps need not add up to 360. Value 1 of master 7 gives 51.43, which is
                 ' drawn as 51.
-                Dim angle As Integer = x
+                Dim angle As Integer = share
 
                 ' Category 1 always starts at 0 degrees, and start then marks where the next slice
                 ' begins.
                 start = angle
 
-                ' From here on, enda holds a slice's starting angle and starta its sweep, both in
-                ' degrees.
-                enda(0) = 0
+                ' slice_start holds a slice's starting angle and slice_sweep its sweep, both in degrees.
+                slice_start(0) = 0
 
-                starta(0) = angle
+                slice_sweep(0) = angle
 
                 ' FillPie measures angles clockwise from the positive x axis. The pie fills the
                 ' whole client area, so a control that is not square draws an ellipse.
@@ -700,17 +698,17 @@ Public Class piechart
 
                 Dim color As New System.Drawing.SolidBrush(catagory2_color)
 
-                Dim x As Double = catagory2_value / master_value
+                Dim share As Double = catagory2_value / master_value
 
-                x *= 360
+                share *= 360
 
-                Dim angle As Integer = x
+                Dim angle As Integer = share
 
                 ' start is read before it is advanced, so each slice begins where the previously
                 ' drawn one ended.
-                enda(1) = start
+                slice_start(1) = start
 
-                starta(1) = angle
+                slice_sweep(1) = angle
 
                 graph.FillPie(color, 0, 0, Width, Height, start, angle)
 
@@ -728,15 +726,15 @@ Public Class piechart
 
                 Dim color As New System.Drawing.SolidBrush(catagory3_color)
 
-                Dim x As Double = catagory3_value / master_value
+                Dim share As Double = catagory3_value / master_value
 
-                x *= 360
+                share *= 360
 
-                Dim angle As Integer = x
+                Dim angle As Integer = share
 
-                enda(2) = start
+                slice_start(2) = start
 
-                starta(2) = angle
+                slice_sweep(2) = angle
 
                 graph.FillPie(color, 0, 0, Width, Height, start, angle)
 
@@ -752,15 +750,15 @@ Public Class piechart
 
                 Dim color As New System.Drawing.SolidBrush(catagory4_color)
 
-                Dim x As Double = catagory4_value / master_value
+                Dim share As Double = catagory4_value / master_value
 
-                x *= 360
+                share *= 360
 
-                Dim angle As Integer = x
+                Dim angle As Integer = share
 
-                enda(3) = start
+                slice_start(3) = start
 
-                starta(3) = angle
+                slice_sweep(3) = angle
 
                 graph.FillPie(color, 0, 0, Width, Height, start, angle)
 
@@ -776,15 +774,15 @@ Public Class piechart
 
                 Dim color As New System.Drawing.SolidBrush(catagory5_color)
 
-                Dim x As Double = catagory5_value / master_value
+                Dim share As Double = catagory5_value / master_value
 
-                x *= 360
+                share *= 360
 
-                Dim angle As Integer = x
+                Dim angle As Integer = share
 
-                enda(4) = start
+                slice_start(4) = start
 
-                starta(4) = angle
+                slice_sweep(4) = angle
 
                 graph.FillPie(color, 0, 0, Width, Height, start, angle)
 
@@ -799,15 +797,15 @@ Public Class piechart
 
                 Dim color As New System.Drawing.SolidBrush(catagory6_color)
 
-                Dim x As Double = catagory6_value / master_value
+                Dim share As Double = catagory6_value / master_value
 
-                x *= 360
+                share *= 360
 
-                Dim angle As Integer = x
+                Dim angle As Integer = share
 
-                enda(5) = start
+                slice_start(5) = start
 
-                starta(5) = angle
+                slice_sweep(5) = angle
 
                 graph.FillPie(color, 0, 0, Width, Height, start, angle)
 
@@ -822,15 +820,15 @@ Public Class piechart
 
                 Dim color As New System.Drawing.SolidBrush(catagory7_color)
 
-                Dim x As Double = catagory7_value / master_value
+                Dim share As Double = catagory7_value / master_value
 
-                x *= 360
+                share *= 360
 
-                Dim angle As Integer = x
+                Dim angle As Integer = share
 
-                enda(6) = start
+                slice_start(6) = start
 
-                starta(6) = angle
+                slice_sweep(6) = angle
 
                 graph.FillPie(color, 0, 0, Width, Height, start, angle)
 
@@ -845,15 +843,15 @@ Public Class piechart
 
                 Dim color As New System.Drawing.SolidBrush(catagory8_color)
 
-                Dim x As Double = catagory8_value / master_value
+                Dim share As Double = catagory8_value / master_value
 
-                x *= 360
+                share *= 360
 
-                Dim angle As Integer = x
+                Dim angle As Integer = share
 
-                enda(7) = start
+                slice_start(7) = start
 
-                starta(7) = angle
+                slice_sweep(7) = angle
 
                 graph.FillPie(color, 0, 0, Width, Height, start, angle)
 
@@ -868,15 +866,15 @@ Public Class piechart
 
                 Dim color As New System.Drawing.SolidBrush(catagory9_color)
 
-                Dim x As Double = catagory9_value / master_value
+                Dim share As Double = catagory9_value / master_value
 
-                x *= 360
+                share *= 360
 
-                Dim angle As Integer = x
+                Dim angle As Integer = share
 
-                enda(8) = start
+                slice_start(8) = start
 
-                starta(8) = angle
+                slice_sweep(8) = angle
 
                 graph.FillPie(color, 0, 0, Width, Height, start, angle)
 
@@ -891,15 +889,15 @@ Public Class piechart
 
                 Dim color As New System.Drawing.SolidBrush(catagory10_color)
 
-                Dim x As Double = catagory10_value / master_value
+                Dim share As Double = catagory10_value / master_value
 
-                x *= 360
+                share *= 360
 
-                Dim angle As Integer = x
+                Dim angle As Integer = share
 
-                enda(9) = start
+                slice_start(9) = start
 
-                starta(9) = angle
+                slice_sweep(9) = angle
 
                 graph.FillPie(color, 0, 0, Width, Height, start, angle)
 
@@ -919,7 +917,7 @@ Public Class piechart
             ' Runs over degrees 0 through 359.
             While a <> 360
 
-                If enda(9) <= a And a < enda(9) + starta(9) Then
+                If slice_start(9) <= a And a < slice_start(9) + slice_sweep(9) Then
 
                     ' Point on the pie's edge at angle a, measured from the pie's centre, with
                     ' degrees converted to radians: a = 90 gives the middle of the bottom edge.
@@ -927,100 +925,100 @@ Public Class piechart
 
                     y(a) = (Height / 2 + Height / 2 * Math.Sin(a * Math.PI / 180))
 
-                    sl(a) = "catagory10"
+                    slice_name(a) = "catagory10"
 
 
                 End If
 
                 ' The checks run from category 10 down to 1, so when more than one matches a
-                ' degree, the one checked last overwrites x, y and sl.
-                If enda(8) <= a And a < enda(8) + starta(8) Then
+                ' degree, the one checked last overwrites x, y and slice_name.
+                If slice_start(8) <= a And a < slice_start(8) + slice_sweep(8) Then
 
                     x(a) = (Width / 2 + Width / 2 * Math.Cos(a * Math.PI / 180))
 
                     y(a) = (Height / 2 + Height / 2 * Math.Sin(a * Math.PI / 180))
 
-                    sl(a) = "catagory9"
+                    slice_name(a) = "catagory9"
 
                 End If
 
-                If enda(7) <= a And a < enda(7) + starta(7) Then
+                If slice_start(7) <= a And a < slice_start(7) + slice_sweep(7) Then
 
                     x(a) = (Width / 2 + Width / 2 * Math.Cos(a * Math.PI / 180))
 
                     y(a) = (Height / 2 + Height / 2 * Math.Sin(a * Math.PI / 180))
 
-                    sl(a) = "catagory8"
+                    slice_name(a) = "catagory8"
 
                 End If
 
-                If enda(6) <= a And a < enda(6) + starta(6) Then
+                If slice_start(6) <= a And a < slice_start(6) + slice_sweep(6) Then
 
                     x(a) = (Width / 2 + Width / 2 * Math.Cos(a * Math.PI / 180))
 
                     y(a) = (Height / 2 + Height / 2 * Math.Sin(a * Math.PI / 180))
 
-                    sl(a) = "catagory7"
+                    slice_name(a) = "catagory7"
 
                 End If
 
-                If enda(5) <= a And a < enda(5) + starta(5) Then
+                If slice_start(5) <= a And a < slice_start(5) + slice_sweep(5) Then
 
                     x(a) = (Width / 2 + Width / 2 * Math.Cos(a * Math.PI / 180))
 
                     y(a) = (Height / 2 + Height / 2 * Math.Sin(a * Math.PI / 180))
 
-                    sl(a) = "catagory6"
+                    slice_name(a) = "catagory6"
 
                 End If
 
-                If enda(4) <= a And a < enda(4) + starta(4) Then
+                If slice_start(4) <= a And a < slice_start(4) + slice_sweep(4) Then
 
                     x(a) = (Width / 2 + Width / 2 * Math.Cos(a * Math.PI / 180))
 
                     y(a) = (Height / 2 + Height / 2 * Math.Sin(a * Math.PI / 180))
 
-                    sl(a) = "catagory5"
+                    slice_name(a) = "catagory5"
 
                 End If
 
-                If enda(3) <= a And a < enda(3) + starta(3) Then
+                If slice_start(3) <= a And a < slice_start(3) + slice_sweep(3) Then
 
                     x(a) = (Width / 2 + Width / 2 * Math.Cos(a * Math.PI / 180))
 
                     y(a) = (Height / 2 + Height / 2 * Math.Sin(a * Math.PI / 180))
 
-                    sl(a) = "catagory4"
+                    slice_name(a) = "catagory4"
 
                 End If
 
-                If enda(2) <= a And a < enda(2) + starta(2) Then
+                If slice_start(2) <= a And a < slice_start(2) + slice_sweep(2) Then
 
                     x(a) = (Width / 2 + Width / 2 * Math.Cos(a * Math.PI / 180))
 
                     y(a) = (Height / 2 + Height / 2 * Math.Sin(a * Math.PI / 180))
 
-                    sl(a) = "catagory3"
+                    slice_name(a) = "catagory3"
 
                 End If
 
-                If enda(1) <= a And a < enda(1) + starta(1) Then
+                If slice_start(1) <= a And a < slice_start(1) + slice_sweep(1) Then
 
                     x(a) = (Width / 2 + Width / 2 * Math.Cos(a * Math.PI / 180))
 
                     y(a) = (Height / 2 + Height / 2 * Math.Sin(a * Math.PI / 180))
 
-                    sl(a) = "catagory2"
+                    slice_name(a) = "catagory2"
 
                 End If
 
-                If enda(0) <= a And a < enda(0) + starta(0) Then
+                If slice_start(0) <= a And a < slice_start(0) + slice_sweep(0) Then
 
                     x(a) = (Width / 2 + Width / 2 * Math.Cos(a * Math.PI / 180))
 
                     y(a) = (Height / 2 + Height / 2 * Math.Sin(a * Math.PI / 180))
 
-                    sl(a) = "catagory1"
+                    slice_name(a) = "catagory1"
 
                 End If
 

@@ -2,10 +2,6 @@ Public Class scrolling_text
 
     Dim complete_text As String
 
-    Dim current_text As String = Nothing
-
-    Dim pic_num As Int32 = 0
-
     Dim time As Integer
 
     Dim go As Boolean

@@ -29,7 +29,7 @@ Namespace GradientControls
                 ' nothing else changed.
                 gradient_style = value
                 Try
-                    If gradient_style.GradientAngle <> 0 Or gradient_style.GradientAngle = 0 Then GradientAngle() = gradient_style.GradientAngle
+                    GradientAngle() = gradient_style.GradientAngle
                     ' Lists with fewer than two entries are skipped, so the control keeps its
                     ' current gradient.
                     If gradient_style.GradientColorArray.Count >= 2 Then GradientColorArray = New List(Of Color)(gradient_style.GradientColorArray)
@@ -74,9 +74,7 @@ Namespace GradientControls
                 Return gradient_angle
             End Get
             Set(ByVal value As Integer)
-                Dim range As New Boolean
-                range = -1 < value
-                If range < 256 Then gradient_angle = value Else gradient_angle = 90
+                gradient_angle = value
                 Refresh()
             End Set
         End Property

@@ -46,13 +46,9 @@ Namespace GradientControls.styles
                 Return gradient_angle
             End Get
             Set(ByVal value As Integer)
-                Dim range As New Boolean
-                range = -1 < value
-                If range < 256 Then gradient_angle = value Else gradient_angle = 90
+                gradient_angle = value
             End Set
         End Property
-
-        Const z As Single = 0.0
 
         ''' <summary>
         ''' Creates a new instance of the style class
